@@ -31,30 +31,7 @@ create table TIGER_01 (
     tolat varchar(9)
 )
 GO
-create table TIGER_01_MIN_temp (
-    tlid varchar(10),
-    fedirp varchar(2),
-    fename varchar(30),
-    fetype varchar(4),
-    fedirs varchar(2),
-    cfcc varchar(3),
-    fraddl varchar(11),
-    toaddl varchar(11),
-    fraddr varchar(11),
-    toaddr varchar(11),
-    zipl varchar(5),
-    zipr varchar(5),
-    statel varchar(2),
-    stater varchar(2),
-    countyl varchar(3),
-    countyr varchar(3),
-    placel varchar(5),
-    placer varchar(5),
-    frlong varchar(10),
-    frlat varchar(9),
-    tolong varchar(10),
-    tolat varchar(9)
-)
+create table TIGER_01_MIN_temp (like TIGER_01)
 GO
 create table FIPS55 (
     statefp varchar(2),

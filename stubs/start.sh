@@ -4,7 +4,7 @@
 # Run as root. WEB_PORT picks the web stand-in's port (default 8080).
 here=$(cd "$(dirname "$0")" && pwd)
 port=${WEB_PORT:-8080}
-pg_ctlcluster 15 main start 2>/dev/null
+pg_ctlcluster 15 main start >/dev/null 2>&1
 su postgres -c "psql -qc \"create role tiger login password 'tiger'\"" 2>/dev/null
 su postgres -c "createdb -O tiger tiger" 2>/dev/null
 pg_isready -q -h localhost || { echo "PostgreSQL did not start"; exit 1; }

@@ -61,7 +61,7 @@ Public Class Wizard
     Private Sub NextClick(ByVal sender As Object, ByVal e As EventArgs)
         Dim page As WizardPage = Pages(current)
         page.OnCloseFromNext(New PageEventArgs)
-        If page.IsFinishPage OrElse current = Pages.Count - 1 Then
+        If page.IsFinishPage Then
             FindForm().Close()
         Else
             ShowPage(current + 1, True)

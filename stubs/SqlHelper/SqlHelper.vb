@@ -5,9 +5,6 @@ Imports Npgsql
 
 Public NotInheritable Class SqlHelper
 
-    Private Sub New()
-    End Sub
-
     Public Shared Function ExecuteScalar(ByVal connectionString As String, ByVal commandType As CommandType, ByVal commandText As String) As Object
         Using connection As NpgsqlConnection = Connect(connectionString)
             Return BuildCommand(connection, commandType, commandText, New SqlParameter() {}).ExecuteScalar()

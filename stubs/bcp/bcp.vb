@@ -13,7 +13,7 @@ Module Bcp
         For i As Integer = 3 To args.Length - 1
             options(args(i).Substring(0, 2)) = args(i).Substring(2)
         Next
-        Dim maxErrors As Integer = If(options.ContainsKey("-m"), CInt(options("-m")), 10)
+        Dim maxErrors As Integer = CInt(options("-m"))
         Dim conn As String = "server=" & options("-S") & ";database=" & target(0) & ";uid=" & options("-U") & ";pwd=" & options("-P")
 
         Dim format() As String = File.ReadAllLines(options("-f"))
