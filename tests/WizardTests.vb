@@ -63,22 +63,21 @@ Public Class WizardTests
         Dim folder As String = NewTempFolder()
         Dim web As Process = StartWeb()
         Try
-            Dim main As Main = Start(folder)
-            WalkTo(main, main.Download)
-            main.Button2.PerformClick()
-            WaitFor(Function() main.lblState.Text = "Downloads Complete")
-            Assert.True(main.Wizard1.NextEnabled)
-            main.Close()
+            Dim download = Function() As Main
+                               Dim main As Main = Start(folder)
+                               WalkTo(main, main.Download)
+                               main.Button2.PerformClick()
+                               WaitFor(Function() main.lblState.Text = "Downloads Complete")
+                               main.Close()
+                               Return main
+                           End Function
+            Assert.True(download().Wizard1.NextEnabled)
             For Each zip As String In New String() {"AL/tgr01001.zip", "AL/tgr01003.zip", "DE/tgr10001.zip"}
                 Assert.True(File.Exists(Path.Combine(folder, zip)), zip)
             Next
 
             File.WriteAllText(Path.Combine(folder, "AL/tgr01001.zip"), "kept")
-            main = Open()
-            WalkTo(main, main.Download)
-            main.Button2.PerformClick()
-            WaitFor(Function() main.lblState.Text = "Downloads Complete")
-            main.Close()
+            download()
             Assert.Equal("kept", File.ReadAllText(Path.Combine(folder, "AL/tgr01001.zip")))
         Finally
             web.Kill()
