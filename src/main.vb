@@ -42,6 +42,13 @@ Public Class Main
     Private Sub writevars()
         com.dorlara.INItoHashtable.WriteINI(vars, appdir + "config.ini", "|")
     End Sub
+    ''' <summary>
+    ''' Runs a change to the form's controls on the form's own thread, and waits for it. The long
+    ''' steps call it from their worker threads. Once the form is closed there is nothing to change.
+    ''' </summary>
+    Private Sub OnFormThread(ByVal change As MethodInvoker)
+        If IsHandleCreated Then Invoke(change)
+    End Sub
 
 #Region "Downloads"
     Public Sub downloadTiger()
@@ -52,7 +59,7 @@ Public Class Main
             TempFolder = vars("tempfolder").Trim
             If Not TempFolder.EndsWith("\") Then TempFolder &= "\"
 
-            lblState.Text = "Gathering Download Locations"
+            OnFormThread(Sub() lblState.Text = "Gathering Download Locations")
             Dim i As Decimal = 0
             ' url captures the state's directory link, which ends with "/". abbr must be two
             ' capital letters and becomes the subfolder name, so a link ending in /AL/ is stored
@@ -85,14 +92,14 @@ Public Class Main
             ' setup the progress bars. do to the cleanliness of the census website, the
             ' percentage done display will be inacurate since the number of files in each
             ' state will be variable.
-            pbState.Maximum = stateMatches.Count
-            pbState.Value = 0
+            OnFormThread(Sub() pbState.Maximum = stateMatches.Count)
+            OnFormThread(Sub() pbState.Value = 0)
 
             For Each sMatch In stateMatches
                 ' parse each state for the files.
                 strData = ""
                 strState = sMatch.Groups("abbr").Value
-                lblState.Text = "State/Territory: " & strState & ""
+                OnFormThread(Sub() lblState.Text = "State/Territory: " & strState & "")
 
                 ' check state dir exists
                 strFile = TempFolder & strState & "\"
@@ -105,11 +112,11 @@ Public Class Main
                 strData = System.Text.Encoding.ASCII.GetString(wc.DownloadData(strURL))
 
                 zipMatches = Regex.Matches(strData, strZipSearch, RegexOptions.IgnoreCase Or RegexOptions.Multiline)
-                pb.Maximum = zipMatches.Count
-                pb.Value = 0
+                OnFormThread(Sub() pb.Maximum = zipMatches.Count)
+                OnFormThread(Sub() pb.Value = 0)
 
                 For Each cMatch In zipMatches
-                    lblDown.Text = cMatch.Groups("url").Value
+                    OnFormThread(Sub() lblDown.Text = cMatch.Groups("url").Value)
 
                     ' check that the file: archive -> state -> file exists
                     fileblock = strFile + cMatch.Groups("url").Value
@@ -121,19 +128,19 @@ Public Class Main
                         wc.DownloadFile(strURL + "/" + cMatch.Groups("url").Value, fileblock)
                     End If
 
-                    pb.Value += 1
+                    OnFormThread(Sub() pb.Value += 1)
                 Next
-                pbState.Value += 1
+                OnFormThread(Sub() pbState.Value += 1)
             Next
             ' Next is enabled only when every state finished. On an error, Button2 is re-enabled
             ' so the download can be retried.
             Wizard1.NextEnabled = True
         Catch ex As Exception
             MsgBox(ex.Message)
-            Button2.Enabled = True
+            OnFormThread(Sub() Button2.Enabled = True)
         End Try
 
-        lblState.Text = "Downloads Complete"
+        OnFormThread(Sub() lblState.Text = "Downloads Complete")
     End Sub
     Private downThread As Thread
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
@@ -197,37 +204,41 @@ Public Class Main
 
         ' setup the progress bars
         Dim dirs() As String = Directory.GetDirectories(TempFolder)
-        pbDir.Maximum = dirs.Length
-        pbDir.Value = 0
+        OnFormThread(Sub() pbDir.Maximum = dirs.Length)
+        OnFormThread(Sub() pbDir.Value = 0)
 
         For Each dirPath As String In dirs
 
             ' update the state
-            lblDir.Text = dirPath
+            OnFormThread(Sub() lblDir.Text = dirPath)
 
             ' setup the progress bar for the zip extraction
             Dim Files() As String = Directory.GetFiles(dirPath, "*.zip")
-            pbZIP.Maximum = Files.Length
-            pbZIP.Value = 0
+            OnFormThread(Sub() pbZIP.Maximum = Files.Length)
+            OnFormThread(Sub() pbZIP.Value = 0)
 
             For Each fileName As String In Files
                 ' start extraction        
 
                 ' inform the user of the current zip file
-                lblZIP.Text = "Extracting " & fileName
+                OnFormThread(Sub() lblZIP.Text = "Extracting " & fileName)
                 Dim fz As FastZip = New FastZip
                 ' The third argument is a name filter. Only entries matching rt1, and then rt2,
                 ' are written into the state folder beside the zip, so each archive is read twice.
-                fz.ExtractZip(fileName, dirPath, "rt1")
-                fz.ExtractZip(fileName, dirPath, "rt2")
+                Try
+                    fz.ExtractZip(fileName, dirPath, "rt1")
+                    fz.ExtractZip(fileName, dirPath, "rt2")
+                Catch ex As Exception
+                    MsgBox(ex.Message + vbCrLf + fileName)
+                End Try
                 fz = Nothing
-                pbZIP.Value += 1
+                OnFormThread(Sub() pbZIP.Value += 1)
 
             Next
-            pbDir.Value += 1
+            OnFormThread(Sub() pbDir.Value += 1)
         Next
 
-        Button3.Enabled = True
+        OnFormThread(Sub() Button3.Enabled = True)
         Wizard1.NextEnabled = True
     End Sub
 #End Region
@@ -360,23 +371,23 @@ Public Class Main
 
             ' setup the progress bars
             Dim dirs() As String = Directory.GetDirectories(TempFolder)
-            pbLoadDir.Maximum = dirs.Length
-            pbLoadDir.Value = 0
+            OnFormThread(Sub() pbLoadDir.Maximum = dirs.Length)
+            OnFormThread(Sub() pbLoadDir.Value = 0)
 
             Dim FormatFile As String = appdir + "tiger_MIN1.txt"
             For Each dirPath As String In dirs
 
                 ' update the state
-                txtLoadDir.Text = dirPath
+                OnFormThread(Sub() txtLoadDir.Text = dirPath)
 
                 Dim Files() As String = Directory.GetFiles(dirPath, "*.rt1")
                 ' Only rt1 files are bulk-loaded here. The rt2 files extracted earlier are not
                 ' read by this step.
-                pbT1File.Maximum = Files.Length
-                pbT1File.Value = 0
+                OnFormThread(Sub() pbT1File.Maximum = Files.Length)
+                OnFormThread(Sub() pbT1File.Value = 0)
 
                 For Each fileName As String In Files
-                    lblT1File.Text = "Loading " & fileName
+                    OnFormThread(Sub() lblT1File.Text = "Loading " & fileName)
                     Dim p As New Diagnostics.Process
                     p.StartInfo.UseShellExecute = True
                     p.StartInfo.FileName = vars("bcppath").Trim
@@ -392,7 +403,7 @@ Public Class Main
                     p.WaitForExit()
 
                     ' just to be certain, insert the load data into the type 1 table, then truncate the temp one
-                    lblT1File.Text = "Cleaning " & fileName
+                    OnFormThread(Sub() lblT1File.Text = "Cleaning " & fileName)
                     Try
                         ' Only rows whose fename is non-empty, whose cfcc starts with A, and that
                         ' have at least one of fraddr/fraddl and at least one of zipr/zipl are
@@ -405,16 +416,16 @@ Public Class Main
                             Return
                         End If
                     End Try
-                    pbT1File.Value += 1
+                    OnFormThread(Sub() pbT1File.Value += 1)
                 Next
-                pbLoadDir.Value += 1
+                OnFormThread(Sub() pbLoadDir.Value += 1)
             Next
         Catch ex As Exception
             MsgBox(ex.Message)
         Finally
             Wizard1.NextEnabled = True
-            btnLoad.Enabled = True
-            Label1.Text = "Done"
+            OnFormThread(Sub() btnLoad.Enabled = True)
+            OnFormThread(Sub() Label1.Text = "Done")
         End Try
     End Sub
 #End Region
@@ -431,7 +442,7 @@ Public Class Main
         TempFolder = vars("tempfolder").Trim
         If Not TempFolder.EndsWith("\") Then TempFolder &= "\"
         Try
-            lblFIPS.Text = "Downloading FIPS Data"
+            OnFormThread(Sub() lblFIPS.Text = "Downloading FIPS Data")
             Try
                 ' An existing fips.zip is reused. Each stage reports its own error and the next
                 ' stage still runs.
@@ -442,7 +453,7 @@ Public Class Main
             Catch ex As Exception
                 MsgBox(ex.Message)
             End Try
-            lblFIPS.Text = "Extracting FIPS Data"
+            OnFormThread(Sub() lblFIPS.Text = "Extracting FIPS Data")
             Try
                 Dim f As New FastZip
                 ' Entries matching "txt" land in the TempFolder root. vars("fipsfile") must name
@@ -452,7 +463,7 @@ Public Class Main
                 MsgBox(ex.Message)
             End Try
 
-            lblFIPS.Text = "Loading FIPS Data"
+            OnFormThread(Sub() lblFIPS.Text = "Loading FIPS Data")
             Try
                 Dim FormatFIPS As String = appdir + "fips55.txt"
 
@@ -466,14 +477,14 @@ Public Class Main
             Catch ex As Exception
                 MsgBox(ex.Message)
             End Try
-            lblFIPS.Text = "Finished"
+            OnFormThread(Sub() lblFIPS.Text = "Finished")
         Catch ex As Exception
             MsgBox(ex.Message)
             Wizard1.NextEnabled = True
-            btnFips.Enabled = True
+            OnFormThread(Sub() btnFips.Enabled = True)
         End Try
         Wizard1.NextEnabled = True
-        btnFips.Enabled = True
+        OnFormThread(Sub() btnFips.Enabled = True)
     End Sub
 #End Region
 
@@ -495,7 +506,7 @@ Public Class Main
         P.Start()
         P.WaitForExit()
 
-        Label2.Text = "Done"
+        OnFormThread(Sub() Label2.Text = "Done")
     End Sub
 #End Region
 

@@ -38,8 +38,13 @@ Module Harness
         Return Open()
     End Function
 
-    ''' <summary>Shows a new Main with the login of stubs/start.sh typed on DBinfo.</summary>
+    ''' <summary>
+    ''' Shows a new Main with the login of stubs/start.sh typed on DBinfo. A control changed from a
+    ''' worker thread then throws. Mono's MessageBox, shown from a worker, touches the main form from
+    ''' there too, so the tests in which a worker shows one turn the check off.
+    ''' </summary>
     Function Open() As Main
+        Control.CheckForIllegalCrossThreadCalls = True
         Dim main As New Main
         main.Show()
         Application.DoEvents()

@@ -86,6 +86,7 @@ Public Class WizardTests
         UseFreeProxyPort()
         Dim failing As Main = Open()
         WalkTo(failing, failing.Download)
+        Control.CheckForIllegalCrossThreadCalls = False
         Dim reply = Answer("OK")
         failing.Button2.PerformClick()
         WaitFor(Function() failing.Button2.Enabled)
@@ -99,10 +100,15 @@ Public Class WizardTests
         Dim folder As String = NewTempFolder()
         CopySample(folder, "AL", "tgr01001.zip")
         CopySample(folder, "DE", "tgr10001.zip")
+        File.WriteAllText(Path.Combine(folder, "AL", "tgr01002.zip"), "cut short")
         Dim main As Main = Start(folder)
         WalkTo(main, main.Extract)
+        Control.CheckForIllegalCrossThreadCalls = False
+        Dim reply = Answer("OK")
         main.Button3.PerformClick()
         WaitFor(Function() main.Button3.Enabled)
+        Assert.EndsWith("tgr01002.zip", reply.Result(0))
+        Assert.True(main.Wizard1.NextEnabled)
         main.Close()
         For Each name As String In New String() {"AL/tgr01001.rt1", "AL/tgr01001.rt2", "DE/tgr10001.rt1", "DE/tgr10001.rt2"}
             Assert.True(File.Exists(Path.Combine(folder, name)), name)
@@ -156,6 +162,7 @@ Public Class WizardTests
         CopySample(folder, "AL", "tgr01001.zip", True)
         Dim main As Main = Start(folder, BcpPath)
         WalkTo(main, main.LoadData)
+        Control.CheckForIllegalCrossThreadCalls = False
         Dim reply = Answer("Yes")
         main.btnLoad.PerformClick()
         WaitFor(Function() main.btnLoad.Enabled)
