@@ -125,7 +125,7 @@ Public Class Main
                     ' fetches missing files.
                     If File.Exists(fileblock) = False Then
 
-                        wc.DownloadFile(strURL + "/" + cMatch.Groups("url").Value, fileblock)
+                        wc.DownloadFile(strURL + cMatch.Groups("url").Value, fileblock)
                     End If
 
                     OnFormThread(Sub() pb.Value += 1)
@@ -135,12 +135,11 @@ Public Class Main
             ' Next is enabled only when every state finished. On an error, Button2 is re-enabled
             ' so the download can be retried.
             Wizard1.NextEnabled = True
+            OnFormThread(Sub() lblState.Text = "Downloads Complete")
         Catch ex As Exception
             MsgBox(ex.Message)
             OnFormThread(Sub() Button2.Enabled = True)
         End Try
-
-        OnFormThread(Sub() lblState.Text = "Downloads Complete")
     End Sub
     Private downThread As Thread
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
