@@ -18,15 +18,12 @@ Public NotInheritable Class SqlHelper
     End Function
 
     ''' <summary>
-    ''' Opens PostgreSQL with the server, database, uid and pwd of a SQL Server connection string;
-    ''' "host,port" names a port.
+    ''' Opens PostgreSQL with the server, database, uid and pwd of a SQL Server connection string.
     ''' </summary>
     Private Shared Function Connect(ByVal connectionString As String) As NpgsqlConnection
         Dim sql As New SqlConnectionStringBuilder(connectionString)
         Dim pg As New NpgsqlConnectionStringBuilder
-        Dim server() As String = sql.DataSource.Split(","c)
-        pg.Host = server(0)
-        If server.Length > 1 Then pg.Port = CInt(server(1))
+        pg.Host = sql.DataSource
         pg.Database = sql.InitialCatalog
         pg.Username = sql.UserID
         pg.Password = sql.Password
