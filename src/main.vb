@@ -83,11 +83,11 @@ Public Class Main
             ' then parse each state's page for the download location
             Dim sMatch As Match
             Dim cMatch As Match
-            Dim strState, strDir, strFile As String
+            Dim strState, strDir As String
             Dim zipMatches As MatchCollection
             ' Matches relative names such as tgr12345.zip, which are then joined to the state URL.
             Dim strZipSearch As String = "<a href=""(?'url'tgr(?'code'\d{5}).zip)"">"
-            Dim fileblock As String
+            Dim zipPath As String
 
             ' setup the progress bars. do to the cleanliness of the census website, the
             ' percentage done display will be inacurate since the number of files in each
@@ -102,9 +102,9 @@ Public Class Main
                 OnFormThread(Sub() lblState.Text = "State/Territory: " & strState & "")
 
                 ' check state dir exists
-                strFile = TempFolder & strState & "\"
-                If Directory.Exists(strFile) = False Then
-                    Directory.CreateDirectory(strFile)
+                strDir = TempFolder & strState & "\"
+                If Directory.Exists(strDir) = False Then
+                    Directory.CreateDirectory(strDir)
                 End If
 
                 ' parse for downloads
@@ -119,13 +119,13 @@ Public Class Main
                     OnFormThread(Sub() lblDown.Text = cMatch.Groups("url").Value)
 
                     ' check that the file: archive -> state -> file exists
-                    fileblock = strFile + cMatch.Groups("url").Value
+                    zipPath = strDir + cMatch.Groups("url").Value
 
                     ' Archives already on disk are skipped, so running the download again only
                     ' fetches missing files.
-                    If File.Exists(fileblock) = False Then
+                    If File.Exists(zipPath) = False Then
 
-                        wc.DownloadFile(strURL + cMatch.Groups("url").Value, fileblock)
+                        wc.DownloadFile(strURL + cMatch.Groups("url").Value, zipPath)
                     End If
 
                     OnFormThread(Sub() pb.Value += 1)
