@@ -248,7 +248,7 @@ Public Class Main
         Try
             ' ExecuteScalar returns an Object, and the test passes only when it compares equal to
             ' 1.
-            If sqlhelper.ExecuteScalar(conn, CommandType.Text, "select 1") = 1 Then
+            If SqlHelper.ExecuteScalar(conn, CommandType.Text, "select 1") = 1 Then
                 MsgBox("Success!", MsgBoxStyle.Information)
                 Return True
             Else
