@@ -60,7 +60,6 @@ Public Class Main
             If Not TempFolder.EndsWith("\") Then TempFolder &= "\"
 
             OnFormThread(Sub() lblState.Text = "Gathering Download Locations")
-            Dim i As Decimal = 0
             ' url captures the state's directory link, which ends with "/". abbr must be two
             ' capital letters and becomes the subfolder name, so a link ending in /AL/ is stored
             ' under TempFolder\AL\.
